@@ -35,6 +35,11 @@ Public Class TaskTests
     End Sub
 
     <Fact>
+    Public Sub SmallHtmlLeavesAnUnsetDescriptionBlank()
+        Assert.Equal("[]", New DEV_Task().GetTaskSmallHtml("[$$Beschrijving$$]", False, False))
+    End Sub
+
+    <Fact>
     Public Sub PlanningEntryShowsItsTimeClonesAndReadsThroughToItsTask()
         Dim entry As New DEV_TaskSchedule With {.ScheduleID = 7, .TaskID = 3, .ScheduleBy = "Ann",
             .ScheduleDate = New Date(2024, 3, 2), .ScheduleMinutes = 90, .Description = "plan"}

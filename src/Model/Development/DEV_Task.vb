@@ -486,9 +486,9 @@ Public Class DEV_Task
         _result = _result.Replace("$$DeadLine$$", DeadLine.ToString("dd/MM/yyyy"))
         _result = _result.Replace("$$Status$$", StateID.ToString)
         _result = _result.Replace("$$Assignedto$$", AssignedTo)
-        ' Description must not be Nothing here, because Replace is called on it. Only CRLF pairs
-        ' become <br>; a lone LF or CR stays as it is.
-        _result = _result.Replace("$$Beschrijving$$", Description.Replace(vbCrLf, "<br>"))
+        ' An unset Description leaves a blank like the fields above. Only CRLF pairs become <br>;
+        ' a lone LF or CR stays as it is.
+        _result = _result.Replace("$$Beschrijving$$", If(Description, "").Replace(vbCrLf, "<br>"))
         ' One list serves both kinds of entry. $$List$$ is replaced once at the end, so with
         ' neither flag set it becomes empty.
         Dim _List As String = ""
