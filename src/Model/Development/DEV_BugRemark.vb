@@ -17,8 +17,8 @@ Public Class DEV_BugRemark
     ''' </summary>
     Private _DateAdded As Date = System.DateTime.Now
     Private _Title As String
-    Private _AddedByByID As Integer
-    Private _AddedByBy As String
+    Private _AddedByID As Integer
+    Private _AddedBy As String
     Private _Remark As String
     ''' <summary>
     ''' Nothing here ties BugID to a DEV_BugReport or its Remarks list, so the caller must set both.
@@ -54,18 +54,18 @@ Public Class DEV_BugRemark
     End Property
     Public Property AddedByID() As Integer
         Get
-            Return Me._AddedByByID
+            Return Me._AddedByID
         End Get
         Set(ByVal value As Integer)
-            Me._AddedByByID = value
+            Me._AddedByID = value
         End Set
     End Property
     Public Property AddedBy() As String
         Get
-            Return Me._AddedByBy
+            Return Me._AddedBy
         End Get
         Set(ByVal value As String)
-            Me._AddedByBy = value
+            Me._AddedBy = value
         End Set
     End Property
     Public Property Remark() As String
