@@ -723,7 +723,7 @@ Public Class DEV_TaskSchedule
 
     ''' <summary>
     ''' Fallbacks when Task is Nothing: an empty string for text, Low for priority, 0 for numbers
-    ''' and the DEV_States value 0 for state. The two total formats give an empty string rather than
+    ''' and Open for state. The two total formats give an empty string rather than
     ''' "000:00:00".
     ''' </summary>
     ReadOnly Property Task_Project() As String
@@ -768,9 +768,7 @@ Public Class DEV_TaskSchedule
             If Task IsNot Nothing Then
                 Return Task.StateID
             Else
-                ' The 0 converts implicitly to DEV_States; which member that is depends on the
-                ' enum.
-                Return 0
+                Return DEV_States.Open
             End If
         End Get
     End Property
@@ -1268,7 +1266,7 @@ Public Class DEV_WorkLog
     End Property
 
     ''' <summary>
-    ''' Same fallbacks as DEV_TaskSchedule when Task is Nothing: empty strings, Low, and 0.
+    ''' Same fallbacks as DEV_TaskSchedule when Task is Nothing: empty strings, Low, Open and 0.
     ''' </summary>
     ReadOnly Property Task_Project() As String
         Get
@@ -1315,7 +1313,7 @@ Public Class DEV_WorkLog
             If Task IsNot Nothing Then
                 Return Task.StateID
             Else
-                Return 0
+                Return DEV_States.Open
             End If
         End Get
     End Property
