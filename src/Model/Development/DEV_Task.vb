@@ -433,7 +433,6 @@ Public Class DEV_Task
     ''' example, 125 gives "002:05:00", 1500 gives "025:00:00" and 6000 gives "100:00:00".
     ''' </summary>
     Private Function FormatTotal(ByVal _total As Integer) As String
-        Dim _result As String
         Dim _uur As Integer
         Dim _minutes As Integer
         Dim _seconds As String = "00"
@@ -450,8 +449,7 @@ Public Class DEV_Task
         ' Taking off the remainder first makes the division exact. For a non-negative total the
         ' result equals _total \ 60.
         _uur = (_total - _minutes) \ 60
-        Dim _uurSt As String
-        _uurSt = ""
+        Dim _uurSt As String = ""
         ' Pads hours to three digits: 0 to 9 get two zeros, 10 to 99 get one, and 100 and up get
         ' none.
         If _uur < 10 Then
@@ -459,8 +457,7 @@ Public Class DEV_Task
         ElseIf _uur < 100 Then
             _uurSt = "0"
         End If
-        _result = _uurSt & _uur & ":" & _minSt & ":" & _seconds
-        Return _result
+        Return _uurSt & _uur & ":" & _minSt & ":" & _seconds
     End Function
 
     ''' <summary>
@@ -672,8 +669,7 @@ Public Class DEV_TaskSchedule
     ''' </summary>
     ReadOnly Property ScheduleTimeSpan() As TimeSpan
         Get
-            Dim _minutes As Double = _ScheduleMinutes
-            Return TimeSpan.FromMinutes(_minutes)
+            Return TimeSpan.FromMinutes(_ScheduleMinutes)
         End Get
     End Property
     ''' <summary>
@@ -1216,9 +1212,7 @@ Public Class DEV_WorkLog
 
     ReadOnly Property WorkTimeSpan() As TimeSpan
         Get
-            ' WorkMinutes is widened to Double for TimeSpan.FromMinutes.
-            Dim _minutes As Double = _WorkMinutes
-            Return TimeSpan.FromMinutes(_minutes)
+            Return TimeSpan.FromMinutes(_WorkMinutes)
         End Get
     End Property
 
